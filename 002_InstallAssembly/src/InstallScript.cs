@@ -44,8 +44,10 @@ namespace InstallAssembly
             }
             catch { }
 
-            // The base Install runs last, after the custom state has been added to stateSaver.
+            // The base Install runs after the custom state has been added to stateSaver.
             base.Install(stateSaver);
+
+            StartWizard(customParameters);
         }        
         
         public override void Uninstall(IDictionary savedState)
@@ -64,6 +66,8 @@ namespace InstallAssembly
                 SetAPITimeout(0);
             }
             catch { }
+
+            RequestCompletelyRemove(customParameters);
         }     
          
         /// <summary>

@@ -5,8 +5,10 @@ Imports Microsoft.Win32
 Partial Public Class frmSettings
     Inherits System.Windows.Forms.Form
 
-    Public receiveListsXml As XmlDocument
-    Dim ReceiveList, EditedReceiveList, DeletedReceiveList As ArrayList
+    Public receiveListsXml As New XmlDocument
+    Dim ReceiveList As New ArrayList, EditedReceiveList As New ArrayList, DeletedReceiveList As New ArrayList
+    Dim setups As ProgramInits
+    Dim setupsXml As New XmlDocument
 
 #Region "Util Functions"
     'Starting from startup

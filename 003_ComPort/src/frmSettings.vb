@@ -160,7 +160,7 @@ Partial Public Class frmSettings
     '                      The procedure loads the current settings into the form
     ' ==================================================================================
 
-    Private Sub frmSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer = 0
         Dim receiveArrayValue As String
         ' Initialize language    
@@ -289,9 +289,41 @@ Partial Public Class frmSettings
             MessageBox.Show(ex.Message)
         End Try
         'updating values after saving;)
+        LoadRegister()
+
+
+        ' ------------------- APPLY CHANGES -------------------------
+        If Not IsPINVAlid(txtSIMPIN.Text) Then
+            ' Apply stays enabled and nothing from setupsXML.xml or the receive lists is written
+            ' until the PIN passes.
+            epPIN.SetError(txtSIMPIN, lngInformation.InvalidPIN)
+            Exit Sub
+        Else
+            epPIN.SetError(txtSIMPIN, "")
+        End If
+
+
+        ' PBX phones are validated only when the PBX panel is enabled. Apply stays enabled so the
+        ' user can correct the entries and retry.
+        If (panelPBXMode.Enabled) AndAlso (Not ValidatePBXPhones()) Then
+            btnApply.Enabled = True
+            Exit Sub
+        End If
+        ' The settings are saved in XML file located in XMLs\setupsXML.xml
+        
+        ClearAllPBXErrors()
+        ApplyChanges()
+        btnApply.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Reads registerXML.xml into MainForm's audio choices and this form's SIP boxes. It runs at the
+    ''' program's start and after each save.
+    ''' </summary>
+    Public Sub LoadRegister()
         Try
             ' The saved file is re-read so that MainForm and the form show what is actually on
-            ' disk. If the save above failed, this shows the earlier contents.
+            ' disk. If a save failed, this shows the earlier contents.
             Dim doc As XmlDocument = New XmlDocument()
             doc.Load(Environment.CurrentDirectory & "\XMLs\registerXML.xml")
             MainForm.Spk = doc.SelectSingleNode("Root/AudioOut").InnerText
@@ -331,30 +363,6 @@ Partial Public Class frmSettings
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-
-
-        ' ------------------- APPLY CHANGES -------------------------
-        If Not IsPINVAlid(txtSIMPIN.Text) Then
-            ' Apply stays enabled and nothing from setupsXML.xml or the receive lists is written
-            ' until the PIN passes.
-            epPIN.SetError(txtSIMPIN, lngInformation.InvalidPIN)
-            Exit Sub
-        Else
-            epPIN.SetError(txtSIMPIN, "")
-        End If
-
-
-        ' PBX phones are validated only when the PBX panel is enabled. Apply stays enabled so the
-        ' user can correct the entries and retry.
-        If (panelPBXMode.Enabled) AndAlso (Not ValidatePBXPhones()) Then
-            btnApply.Enabled = True
-            Exit Sub
-        End If
-        ' The settings are saved in XML file located in XMLs\setupsXML.xml
-        
-        ClearAllPBXErrors()
-        ApplyChanges()
-        btnApply.Enabled = False
     End Sub
 
     ' ==================== Event Procedure ============================================

@@ -26,7 +26,7 @@ Namespace mserverContactsWS
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = My.MySettings.Default.VelvaVan_mserverContactsWS_Service
+            Me.Url = My.Settings.VelvaVan_mserverContactsWS_Service
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

@@ -23,7 +23,7 @@ Namespace mserverStatusesWS
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = My.MySettings.Default.VelvaVan_mserverStatusesWS_Service
+            Me.Url = My.Settings.VelvaVan_mserverStatusesWS_Service
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

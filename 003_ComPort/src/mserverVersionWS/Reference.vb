@@ -24,7 +24,7 @@ Namespace mserverVersionWS
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = My.MySettings.Default.SelraLin_mserverVersionWS_VersionWebService
+            Me.Url = My.Settings.SelraLin_mserverVersionWS_VersionWebService
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

@@ -25,7 +25,7 @@ Public Class Step5_Add_Numbers_To_recieve_calls
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If txtAddNumber.Text = "" Then Exit Sub
-        Dim pat As String = "[+]*[0-9]+"
+        Dim pat As String = "^[+]*[0-9]+$"
         Dim r As Regex = New Regex(pat)
         If r.IsMatch(txtAddNumber.Text) = False Then
             lblErrorMsg.Text = "Phone number is not valid!"

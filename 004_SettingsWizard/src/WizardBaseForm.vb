@@ -2,11 +2,12 @@ Public Class WizardBaseForm
 
 
     ''' <summary>
-    ''' Fixes the size at 497 by 340 and centres on the screen, not on a parent window.
+    ''' Fixes the size at 497 by 340, grown as the buttons (drawn 75 by 27) grew for the font, and
+    ''' centres on the screen, not on a parent window.
     ''' </summary>
     Public Sub PlaceForm()
-        Me.Width = 497
-        Me.Height = 340
+        Me.Width = CInt(497 * btnBack.Width / 75)
+        Me.Height = CInt(340 * btnBack.Height / 27)
         Me.CenterToScreen()
 
     End Sub

@@ -118,6 +118,7 @@ Public Class MainForm
                 .SubItems.Add(contact.SpeedDial)
             End With
         Next
+        lvContacts.Sort()
     End Sub
 
 #Region "Menus"

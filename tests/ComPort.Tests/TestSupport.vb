@@ -10,7 +10,17 @@ Imports System.Data.OleDb
 Public Module Install
 
     Public ReadOnly Repo As String = FindRepo(AppDomain.CurrentDomain.BaseDirectory)
+    Public Current As MainForm
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "comport-tests-" & Process.GetCurrentProcess().Id.ToString)
+
+    ' Mono's settings provider reads the config of the process's entry program, not this test
+    ' assembly's copy of the program's App.config: its values are put into the settings once.
+    Sub New()
+        Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/ComPort.Settings"), Configuration.ClientSettingsSection)
+        For Each setting As Configuration.SettingElement In section.Settings
+            Global.ComPort.My.Settings(setting.Name) = setting.Value.ValueXml.InnerText
+        Next
+    End Sub
 
     Private Function FindRepo(ByVal dir As String) As String
         Do Until File.Exists(Path.Combine(dir, "Solution.slnx"))
@@ -37,6 +47,7 @@ Public Module Install
     ''' </summary>
     Public Function Started() As MainForm
         Dim main As MainForm = Global.ComPort.My.MyProject.Forms.MainForm
+        Current = main
         main.Show()
         Within(Function() main.rtbLog.Text.Contains("Testing COM128"))
         main.dbCon = New OleDbConnection("Data Source=" & Path.Combine(Folder, "dmm.mdb"))
@@ -113,7 +124,13 @@ Public MustInherit Class ProgramTest
     End Sub
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
-        Global.ComPort.My.MyProject.Forms.MainForm = Nothing
+        If Current Is Nothing Then Return
+        If Current.CommPort.IsOpen Then Current.CommPort.Close()
+        ' Mono's tray icon leaves its balloon to the finalizer unless it is hidden first.
+        Current.NotifyIcon1.Visible = False
+        Application.DoEvents()
+        Current.Dispose()
+        Current = Nothing
     End Sub
 
 End Class

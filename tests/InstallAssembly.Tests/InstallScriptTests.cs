@@ -68,7 +68,7 @@ public class InstallScriptTests : IDisposable
         Registry.CurrentUser.CreateSubKey(KeyPath).Close();
         // A stand-in wizard that notes the folder it was started in.
         File.WriteAllText(Path.Combine(installDir, "SettingsWizard.exe"), "#!/bin/sh\npwd > started\n");
-        new Mono.Unix.UnixFileInfo(Path.Combine(installDir, "SettingsWizard.exe")).FileAccessPermissions |= Mono.Unix.FileAccessPermissions.UserExecute;
+        System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(installDir, "SettingsWizard.exe")).WaitForExit();
         var state = new Hashtable();
 
         Installer("1", "en").Install(state);

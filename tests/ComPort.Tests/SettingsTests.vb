@@ -1,3 +1,4 @@
+Imports System.Collections
 Imports System.Reflection
 Imports System.Xml
 
@@ -25,6 +26,13 @@ Public Class SettingsTests
     Private Shared Sub Settings(ByVal main As MainForm, ByVal answer As Action(Of frmSettings))
         Assert.Equal(1, Answering(Of frmSettings)(answer, Sub() main.MenuSettings.PerformClick()))
     End Sub
+
+    ' The settings dialog of the started program, shown without waiting.
+    Private Shared Function Opened() As frmSettings
+        Started()
+        Global.ComPort.My.MyProject.Forms.frmSettings.Show()
+        Return Global.ComPort.My.MyProject.Forms.frmSettings
+    End Function
 
     ' Presses Add or Edit and enters the number in the phone dialog, after the refused number if
     ' one is given; returns the mark the refused number got.
@@ -141,6 +149,102 @@ Public Class SettingsTests
         End Using
         Assert.InRange(Played(wave, "Primary Sound Driver"), 0.5, 1.5)
         Assert.InRange(Played(wave, "USB Headset"), 0, 0.2)
+    End Sub
+
+    ' Applies these values; gives the marks on the PIN and the PBX row, and the saved PIN.
+    Private Shared Function Applied(ByVal form As frmSettings, ByVal pin As String, ByVal name As String, ByVal phone As String) As String
+        form.txtSIMPIN.Text = pin
+        form.tbPBXName3.Text = name
+        form.tbPBXPhone3.Text = phone
+        form.btnApply.PerformClick()
+        Return String.Join("|", form.epPIN.GetError(form.txtSIMPIN), form.epPhone.GetError(form.tbPBXName3),
+                           form.epPhone.GetError(form.tbPBXPhone3), Saved("setupsXML.xml", "Root/Setups/SIMPIN"))
+    End Function
+
+    <Fact>
+    Public Sub ApplyStopsWithAMarkOnABadPinOrAnIncompletePbxRowInPbxMode()
+        File.WriteAllText("XMLs/setupsXML.xml", File.ReadAllText("XMLs/setupsXML.xml").Replace("<PBXMode>False", "<PBXMode>True"))
+        Dim form As frmSettings = Opened()
+        Assert.Equal(lngInformation.InvalidPIN & "|||", Applied(form, "123", "", ""))
+        Assert.Equal(lngInformation.InvalidPIN & "|||", Applied(form, "123456789", "", ""))
+        Assert.Equal("||Please specify Phone!|", Applied(form, "1234", "Office", ""))
+        Assert.Equal("|Please specify Name!||", Applied(form, "1234", "", "+3592"))
+        Assert.Equal("||Invalid Phone!|", Applied(form, "1234", "Office", "3592 1"))
+        Assert.Equal("|||12345678", Applied(form, "12345678", "Office", "+3592"))
+        ' In personal mode the rows are not checked; an empty PIN passes.
+        form.rbPersonalMode.Checked = True
+        Assert.Equal("|||", Applied(form, "", "Office", ""))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiveListChangesWaitForApplyAndCancelEachOther()
+        Dim form As frmSettings = Opened()
+        form.tabSettings.SelectedTab = form.pPhoneToSkype
+        ' A pending add is dropped by a delete, a pending delete by an add.
+        Phone(form.btnAdd, "+111")
+        form.lstReceivePhonesList.SelectedItem = "+111"
+        form.btnDelete.PerformClick()
+        form.lstReceivePhonesList.SelectedItem = "+359877654321"
+        form.btnDelete.PerformClick()
+        Phone(form.btnAdd, "+359877654321")
+        Dim pending = Function(list As String) CType(GetType(frmSettings).GetField(list, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), ICollection).Count
+        Assert.Equal(0, pending("ReceiveList") + pending("DeletedReceiveList"))
+        ' Edits are replayed in order.
+        form.lstReceivePhonesList.SelectedItem = "+359888123456"
+        Phone(form.btnEdit, "+222")
+        Phone(form.btnEdit, "+333")
+        Assert.Equal("+359888123456,+359877654321", Numbers())
+
+        form.btnApply.PerformClick()
+
+        Assert.Equal("+333,+359877654321", Numbers())
+        Assert.Equal("+333 +359877654321", String.Join(" ", form.lstReceivePhonesList.Items.Cast(Of String)))
+    End Sub
+
+    <Fact>
+    Public Sub APhoneIsAddedToTheListFileWithItsXmlCharactersEscaped()
+        Dim form As frmSettings = Opened()
+        form.AddToReceiveList("<a & 'b'> ""c""")
+        form.txtSIMPIN.Text = "1234"
+        Assert.Equal(0, Pressing("OK", Sub() form.btnApply.PerformClick()))
+        Assert.Equal("+359888123456,+359877654321,<a & 'b'> ""c""", Numbers())
+    End Sub
+
+    <Fact>
+    Public Sub RingsAreShownAndSavedByTheirListIndex()
+        Dim form As frmSettings = Opened()
+        ' The first entry forwards at once and is saved as 1; entry k is k + 1 rings.
+        Assert.Equal("3 rings", form.cbNumberOfRings.Text)
+        form.cbNumberOfRings.SelectedIndex = 0
+        form.btnApply.PerformClick()
+        Assert.Equal("1", Saved("setupsXML.xml", "Root/Setups/RingsBeforeRedirect"))
+        form.cbNumberOfRings.SelectedIndex = 6
+        form.btnApply.PerformClick()
+        Assert.Equal("7", Saved("setupsXML.xml", "Root/Setups/RingsBeforeRedirect"))
+    End Sub
+
+    <Fact>
+    Public Sub SipWrappersHandBackExactValuesEachParameterNameAndEvents()
+        SipLib.SetParam("Test", "Line", "Proxy", "sip.example.org")
+        SipLib.SetParam("Test", "Line", "Port", "")
+        Assert.Equal("sip.example.org", SipLib.GetParam("Test", "Line", "Proxy"))
+        Assert.Equal("", SipLib.GetParam("Test", "Line", "Unknown"))
+        ' Each call goes on from the name passed; at the end it gives False and an empty name.
+        Dim name As String = "", names As New List(Of String)
+        Do While SipLib.Enumerate("Test", "Line", name)
+            names.Add(name)
+        Loop
+        Assert.Equal({"Proxy", "Port"}, names)
+        Assert.Equal("", name)
+
+        Dim events As New List(Of String)
+        Dim handler As New SipLib.SipEvent(Sub(evt, obj, param) events.Add(evt & " " & obj & " " & param))
+        SipLib.Initialize(handler)
+        SipLib.Invoke("Call", "Line1", "+359888123456")
+        SipLib.Finalize()
+        SipLib.Invoke("Hangup", "Line1")
+        GC.KeepAlive(handler)
+        Assert.Equal({"Call Line1 +359888123456"}, events)
     End Sub
 
 End Class

@@ -242,6 +242,7 @@ Partial Public Class frmSettings
         ' OK writes the settings only when there are unapplied edits. It skips the PIN and PBX
         ' checks that Apply performs.
         If btnApply.Enabled Then
+            SaveRegister()
             ApplyChanges()
         End If
         Me.Close()
@@ -249,9 +250,41 @@ Partial Public Class frmSettings
 
     Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApply.Click
 
-        ' This block is saved before the PIN and PBX checks further down. The SIP, network and
-        ' audio values therefore reach registerXML.xml even when those checks stop the rest of the
-        ' apply.
+        ' The SIP, network and audio values are saved before the PIN and PBX checks further down,
+        ' so they reach registerXML.xml even when those checks stop the rest of the apply.
+        SaveRegister()
+        'updating values after saving;)
+        LoadRegister()
+
+
+        ' ------------------- APPLY CHANGES -------------------------
+        If Not IsPINVAlid(txtSIMPIN.Text) Then
+            ' Apply stays enabled and nothing from setupsXML.xml or the receive lists is written
+            ' until the PIN passes.
+            epPIN.SetError(txtSIMPIN, lngInformation.InvalidPIN)
+            Exit Sub
+        Else
+            epPIN.SetError(txtSIMPIN, "")
+        End If
+
+
+        ' PBX phones are validated only when the PBX panel is enabled. Apply stays enabled so the
+        ' user can correct the entries and retry.
+        If (panelPBXMode.Enabled) AndAlso (Not ValidatePBXPhones()) Then
+            btnApply.Enabled = True
+            Exit Sub
+        End If
+        ' The settings are saved in XML file located in XMLs\setupsXML.xml
+        
+        ClearAllPBXErrors()
+        ApplyChanges()
+        btnApply.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes the SIP, network and audio values of the dialog to registerXML.xml.
+    ''' </summary>
+    Private Sub SaveRegister()
         Try
             Dim doc As XmlDocument = New XmlDocument()
             doc.Load(Environment.CurrentDirectory & "\XMLs\registerXML.xml")
@@ -288,32 +321,6 @@ Partial Public Class frmSettings
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-        'updating values after saving;)
-        LoadRegister()
-
-
-        ' ------------------- APPLY CHANGES -------------------------
-        If Not IsPINVAlid(txtSIMPIN.Text) Then
-            ' Apply stays enabled and nothing from setupsXML.xml or the receive lists is written
-            ' until the PIN passes.
-            epPIN.SetError(txtSIMPIN, lngInformation.InvalidPIN)
-            Exit Sub
-        Else
-            epPIN.SetError(txtSIMPIN, "")
-        End If
-
-
-        ' PBX phones are validated only when the PBX panel is enabled. Apply stays enabled so the
-        ' user can correct the entries and retry.
-        If (panelPBXMode.Enabled) AndAlso (Not ValidatePBXPhones()) Then
-            btnApply.Enabled = True
-            Exit Sub
-        End If
-        ' The settings are saved in XML file located in XMLs\setupsXML.xml
-        
-        ClearAllPBXErrors()
-        ApplyChanges()
-        btnApply.Enabled = False
     End Sub
 
     ''' <summary>

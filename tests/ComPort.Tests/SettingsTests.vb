@@ -54,11 +54,10 @@ Public Class SettingsTests
     Private mark As String, titles As New List(Of String), shown As String
 
     ' Changes each tab and the receive list (one number refused), applies, opens the message
-    ' dialogs (their buttons belong to modes this edition hides), then changes a value and OKs.
+    ' dialogs (their buttons belong to modes this edition hides), then changes two values and OKs.
     Private Sub ChangeAndApply(ByVal form As frmSettings)
         form.txtSIMPIN.Text = "1234"
         form.cbAutoStart.Checked = True
-        form.txtDisplayName.Text = "Ivan"
         form.tabSettings.SelectedTab = form.pPhoneToSkype
         mark = Phone(form.btnAdd, "+359899111222", "12 ab")
         form.lstReceivePhonesList.SelectedIndex = 0
@@ -77,6 +76,7 @@ Public Class SettingsTests
                 click.Invoke(form.btnProMessage, {EventArgs.Empty})
             End Sub)
         form.txtForewardPhone.Text = "+359888999000"
+        form.txtDisplayName.Text = "Ivan"
         form.btnOK.PerformClick()
     End Sub
 

@@ -3,11 +3,9 @@
 ''' </summary>
 Public Class Balloon
 
+    ' Valued as ToolTipIcon.
     Public Enum BalloonMessageTypes
-        None = 0
         Info = 1
-        Warning = 2
-        [Error] = 3
     End Enum
 
     Private Const BalloonTimeOut As Integer = 5000

@@ -128,7 +128,7 @@ namespace InstallAssembly
                   Process _process = new Process();
                   _process.EnableRaisingEvents = true;                
                   _process.StartInfo.WorkingDirectory = ProductPath;
-                  _process.StartInfo.FileName = ProductPath + "\\" + WizardExe;
+                  _process.StartInfo.FileName = Path.Combine(ProductPath, WizardExe);
                   _process.StartInfo.ErrorDialog = false;                                
                   _process.Start();
                 }

@@ -66,9 +66,10 @@ public class InstallScriptTests : IDisposable
     public void InstallSavesTheChoicesSetsTheTimeoutMakesTheShortcutAndStartsTheWizard()
     {
         Registry.CurrentUser.CreateSubKey(KeyPath).Close();
-        // A stand-in wizard that notes the folder it was started in.
-        File.WriteAllText(Path.Combine(installDir, "SettingsWizard.exe"), "#!/bin/sh\npwd > started\n");
-        System.Diagnostics.Process.Start("chmod", "+x " + Path.Combine(installDir, "SettingsWizard.exe")).WaitForExit();
+        // A stand-in wizard that notes the folder it runs from, where it would find its assemblies.
+        File.WriteAllText(Path.Combine(installDir, "wizard.cs"),
+            "class Wizard { static void Main() { System.IO.File.WriteAllText(\"started\", System.AppDomain.CurrentDomain.BaseDirectory); } }");
+        System.Diagnostics.Process.Start("mcs", "-out:" + Path.Combine(installDir, "SettingsWizard.exe") + " " + Path.Combine(installDir, "wizard.cs")).WaitForExit();
         var state = new Hashtable();
 
         Installer("1", "en").Install(state);
@@ -80,7 +81,7 @@ public class InstallScriptTests : IDisposable
         Assert.Contains("TargetPath=" + installDir + "\\VelvaVanSIP.exe", File.ReadAllLines(desktopLink));
         var started = Path.Combine(installDir, "started");
         for (int i = 0; i < 50 && !File.Exists(started); i++) Thread.Sleep(100);
-        Assert.Equal(installDir, File.ReadAllText(started).Trim());
+        Assert.Equal(installDir, File.ReadAllText(started).TrimEnd('/'));
     }
 
     [Fact]

@@ -13,8 +13,38 @@ namespace AxWAVEEXCONTROLLib
   public class AxWaveExCtrl : AxHost
   {
 
+    private AxWaveExCtrlEventMulticaster eventMulticaster;
+
+    private AxHost.ConnectionPointCookie cookie;
+
     public AxWaveExCtrl() : base("3c1c5a6e-0f4b-4d2a-9a57-5b1e8e2b7c10")
     {
+    }
+
+    /// <summary>
+    /// Connects the multicaster to the control's _IWaveExCtrlEvents source once the control exists.
+    /// </summary>
+    protected override void CreateSink()
+    {
+      try
+      {
+        eventMulticaster = new AxWaveExCtrlEventMulticaster(this);
+        cookie = new AxHost.ConnectionPointCookie(GetOcx(), eventMulticaster, typeof(WAVEEXCONTROLLib._IWaveExCtrlEvents));
+      }
+      catch (Exception)
+      {
+      }
+    }
+
+    protected override void DetachSink()
+    {
+      try
+      {
+        cookie.Disconnect();
+      }
+      catch (Exception)
+      {
+      }
     }
 
     public event EventHandler OnPlayDone;

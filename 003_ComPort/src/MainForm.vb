@@ -44,6 +44,11 @@ Public Class MainForm
         Application.AddMessageFilter(New DeviceFilter.DeviceMonitor)
     End Sub
 
+    ' The tray icon goes with the window; left to the finalizer, it can crash or hang the exit.
+    Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        TrayIcon.Dispose()
+    End Sub
+
     Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Application.DoEvents()
         PortManager.CheckForPorts()

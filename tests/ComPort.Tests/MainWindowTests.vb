@@ -19,6 +19,12 @@ Public Class MainWindowTests
         Assert.Equal("Primary Sound Driver", main.Mic)
         Assert.Equal("No modem", main.NotifyIcon1.Text)
         Assert.True(main.NotifyIcon1.Visible)
+
+        ' Exit takes the tray icon with the window.
+        Dim gone As Boolean = False
+        AddHandler main.NotifyIcon1.Disposed, Sub() gone = True
+        main.MenuExit.PerformClick()
+        Assert.True(gone)
     End Sub
 
     <Fact>

@@ -126,9 +126,7 @@ Public MustInherit Class ProgramTest
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         If Current Is Nothing Then Return
         If Current.CommPort.IsOpen Then Current.CommPort.Close()
-        ' Mono's tray icon leaves its balloon to the finalizer unless it is hidden first.
-        Current.NotifyIcon1.Visible = False
-        Application.DoEvents()
+        Current.Close()
         Current.Dispose()
         Current = Nothing
     End Sub

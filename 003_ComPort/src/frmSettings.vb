@@ -171,6 +171,8 @@ Partial Public Class frmSettings
 
         'Read setups file    
         setups.setupsRead()
+        ' The SIP, network and audio boxes show registerXML.xml, so a cancelled edit is gone.
+        LoadRegister()
 
         ' General page 
         txtSIMPIN.Text = setups.Setups.SIMPIN
@@ -359,9 +361,9 @@ Partial Public Class frmSettings
                     .chbUPnP.Checked = CBool(doc.SelectSingleNode("Root/UPnP").InnerText)
                     .chbDefaultCodecOnly.Checked = CBool(doc.SelectSingleNode("Root/DefaultCodecOnly").InnerText)
                     .txtSTUN.Text = doc.SelectSingleNode("Root/STUN").InnerText
-                    .cmbAudioInput.Items.Add(MainForm.Mic)
-                    .cmbAudioOutput.Items.Add(MainForm.Spk)
-                    .cmbAudioCodec.Items.Add(MainForm.ACodec)
+                    If Not .cmbAudioInput.Items.Contains(MainForm.Mic) Then .cmbAudioInput.Items.Add(MainForm.Mic)
+                    If Not .cmbAudioOutput.Items.Contains(MainForm.Spk) Then .cmbAudioOutput.Items.Add(MainForm.Spk)
+                    If Not .cmbAudioCodec.Items.Contains(MainForm.ACodec) Then .cmbAudioCodec.Items.Add(MainForm.ACodec)
                     .cbAutoRegister.Checked = CBool(doc.SelectSingleNode("Root/AutoRegister").InnerText)
                     .cbForceRegister.Checked = CBool(doc.SelectSingleNode("Root/ForceRegister").InnerText)
 

@@ -80,12 +80,13 @@ Public Class SettingsTests
         form.btnOK.PerformClick()
     End Sub
 
-    ' Notes what the dialog shows, adds a number and cancels.
+    ' Notes what the dialog shows, adds a number, changes the SIP name and cancels.
     Private Sub ReadAndCancel(ByVal form As frmSettings)
         shown = String.Join(",", form.txtSIMPIN.Text, form.cbAutoStart.Checked, form.txtForewardPhone.Text, form.txtDisplayName.Text,
                             String.Join(" ", form.lstReceivePhonesList.Items.Cast(Of String)))
         form.tabSettings.SelectedTab = form.pPhoneToSkype
         Phone(form.btnAdd, "+359877000777")
+        form.txtDisplayName.Text = "Petar"
         form.btnCancel.PerformClick()
     End Sub
 
@@ -109,9 +110,12 @@ Public Class SettingsTests
         Assert.Equal("1234,True,+359888999000,Ivan,+359888000111 +359899111222", shown)
         ' What Cancel dropped is not written by the next OK.
         Settings(main, Sub(form)
+                           shown = form.txtDisplayName.Text
                            form.chHibernate.Checked = True
                            form.btnOK.PerformClick()
                        End Sub)
+        Assert.Equal("Ivan", shown)
+        Assert.Equal("Ivan", Saved("registerXML.xml", "Root/DisplayName"))
         Assert.Equal("+359888000111,+359899111222", Numbers())
     End Sub
 

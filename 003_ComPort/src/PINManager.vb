@@ -89,7 +89,9 @@ Module PINManager
                         End If
                     Loop While frmPINNew.PIN <> ""
 
-                    ' AT+CPIN=<PUK>,<new PIN> sends the PUK together with the new PIN.
+                    ' AT+CPIN=<PUK>,<new PIN> sends the PUK together with the new PIN, which
+                    ' READY then saves in place of any PIN the SIM refused.
+                    PINToSave = PINCode
                     ModemManager.SendCommand("AT+CPIN=" + PUKCode + "," + PINCode)
 
                 End If

@@ -93,9 +93,7 @@ Public Class ModemTests
     <Fact>
     Public Sub ALockedSIMTakesThePUKAndTheNewPINTwice()
         Dim main As MainForm = WithModem("--pin 1234 --puk 12345678")
-        For i As Integer = 1 To 3
-            ModemManager.SendCommand("AT+CPIN=0000")
-        Next
+        Dim refused As New Queue(Of String)({"1111", "2222", "3333"})
         Dim unequal As String = Nothing
 
         Answering(Of frmPINNew)(Sub(dialog)
@@ -107,11 +105,12 @@ Public Class ModemTests
                                     dialog.btnOK.PerformClick()
                                 End Sub, _
                                 Sub() Answering(Of frmPIN)(Sub(dialog)
-                                                               dialog.tbPIN.Text = "12345678"
+                                                               dialog.tbPIN.Text = If(dialog.IsPINRequest, refused.Dequeue(), "12345678")
                                                                dialog.btnOK.PerformClick()
-                                                           End Sub, AddressOf PINManager.PINRequest))
+                                                           End Sub, AddressOf ModemManager.initModem))
 
         Assert.Equal("The PINs do not match.", unequal)
+        Assert.True(modem.Printed("AT+CPIN=3333"))
         Assert.True(modem.Printed("AT+CPIN=12345678,4321"))
         Assert.True(Logged(main, "+CPIN: READY"))
         Assert.Equal("4321", Scalar(main, "SELECT SIMPIN AS value FROM Setups"))

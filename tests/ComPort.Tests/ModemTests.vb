@@ -140,6 +140,25 @@ Public Class ModemTests
     End Sub
 
     <Fact>
+    Public Sub PINAndPUKDialogTextsEndBeforeTheirBoxesInBothLanguages()
+        Dim main As MainForm = Started()
+        For Each language As ToolStripItem In main.LanguagesToolStripMenuItem.DropDownItems
+            language.PerformClick()
+            For Each request As Boolean In {True, False}
+                Using dialog As New frmPIN With {.IsPINRequest = request}
+                    dialog.Show()
+                    Assert.True(dialog.lblMessage.Right <= dialog.tbPIN.Left, dialog.lblMessage.Text)
+                End Using
+            Next
+            Using dialog As New frmPINNew
+                dialog.Show()
+                Assert.True(dialog.lblConfirmPIN.Right <= dialog.tbPinConfirm.Left, dialog.lblConfirmPIN.Text)
+                Assert.True(dialog.lblNewPin.Right <= dialog.tbPin.Left, dialog.lblNewPin.Text)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ReadySavesOnlyAPINTypedInTheDialog()
         Dim main As MainForm = Started()
         Dim kept As Object = Scalar(main, "SELECT SIMPIN AS value FROM Setups")

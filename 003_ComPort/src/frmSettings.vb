@@ -327,7 +327,7 @@ Partial Public Class frmSettings
 
     ''' <summary>
     ''' Reads registerXML.xml into MainForm's audio choices and this form's SIP boxes. It runs at the
-    ''' program's start and after each save.
+    ''' program's start, each time the dialog opens and after each save.
     ''' </summary>
     Public Sub LoadRegister()
         Try

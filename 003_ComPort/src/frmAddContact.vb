@@ -290,6 +290,7 @@ Public Class frmAddContact
             Case FormType.Add
                 Me.Text = frmAddTitle
             Case FormType.Edit
+                Me.Text = frmEditTitle
                 Dim sipMan As SIPManager = New SIPManager()
                 Dim editUser As New SIPManager.SipUser()
 

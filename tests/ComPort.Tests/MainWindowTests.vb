@@ -61,7 +61,12 @@ Public Class MainWindowTests
         Assert.Equal("Ivan=7,Maria=2,Office=1", Contacts(main))
 
         main.lvContacts.Items("ivan@sip.example.org").Selected = True
-        Answering(Of frmAddContact)(Sub(form) Fill(form, "+359888000111", "8"), Sub() main.ContactsEditMenuItem.PerformClick())
+        Dim title As String = ""
+        Answering(Of frmAddContact)(Sub(form)
+                                        title = form.Text
+                                        Fill(form, "+359888000111", "8")
+                                    End Sub, Sub() main.ContactsEditMenuItem.PerformClick())
+        Assert.Equal("Edit contact", title)
         Assert.Equal("Ivan=8,Maria=2,Office=1", Contacts(main))
         Assert.Contains("<IdAddress>+359888000111</IdAddress>", File.ReadAllText("XMLs/contactsXML.xml"))
 

@@ -241,11 +241,11 @@ Partial Public Class frmSettings
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' OK writes the settings only when there are unapplied edits. It skips the PIN and PBX
-        ' checks that Apply performs.
+        ' OK applies the unapplied edits as Apply does, and stays open while Apply's PIN or PBX
+        ' check, or a failed save, keeps Apply enabled.
         If btnApply.Enabled Then
-            SaveRegister()
-            ApplyChanges()
+            btnApply_Click(sender, e)
+            If btnApply.Enabled Then Exit Sub
         End If
         Me.Close()
     End Sub
@@ -279,8 +279,9 @@ Partial Public Class frmSettings
         ' The settings are saved in XML file located in XMLs\setupsXML.xml
         
         ClearAllPBXErrors()
-        ApplyChanges()
+        ' Set before the save, whose failure turns Apply on again.
         btnApply.Enabled = False
+        ApplyChanges()
     End Sub
 
     ''' <summary>
@@ -379,14 +380,12 @@ Partial Public Class frmSettings
     ' ==================================================================================
 
     Private Sub ApplyChanges()
-        ' Both files are loaded outside the Try. A missing or malformed file raises to the caller
-        ' instead of showing the NoDatabase message.
-        setupsXml.Load(Environment.CurrentDirectory & "\XMLs\setupsXML.xml")
-        receiveListsXml.Load(Environment.CurrentDirectory & "\XMLs\receiveListsXML.xml")
-
         Dim node As XmlNode
         Dim enumer As XmlNodeList
         Try
+            ' A missing or malformed file ends at the NoDatabase message below.
+            setupsXml.Load(Environment.CurrentDirectory & "\XMLs\setupsXML.xml")
+            receiveListsXml.Load(Environment.CurrentDirectory & "\XMLs\receiveListsXML.xml")
 
             ' Only Setups elements with UserID 1 are updated. If none match, the file is saved
             ' unchanged. A missing child element makes SelectSingleNode return Nothing, and the
@@ -399,7 +398,7 @@ Partial Public Class frmSettings
                 node.SelectSingleNode("SIMPIN").InnerText = txtSIMPIN.Text
                 node.SelectSingleNode("RedirectNumber").InnerText = txtForewardPhone.Text
                 node.SelectSingleNode("RedirectSipName").InnerText = txtRedirectSipName.Text
-                node.SelectSingleNode("RemotePassword").InnerText = "1234"
+                node.SelectSingleNode("RemotePassword").InnerText = setups.Setups.RemotePassword
                 ' This is the inverse of SetNumberOfRings. Index 0 is saved as 1, and index 5 ("6
                 ' rings") is saved as 6. With no selection the index is -1, which is written as 0.
                 node.SelectSingleNode("RingsBeforeRedirect").InnerText = cbNumberOfRings.SelectedIndex + 1
@@ -419,6 +418,7 @@ Partial Public Class frmSettings
         Catch ex As Exception
 
             MessageBox.Show(lngErrors.NoDatabase, lngErrors.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnApply.Enabled = True
 
         End Try
 

@@ -96,12 +96,14 @@ Public Class SettingsTests
         ' The startup folder computed from a path without backslashes is relative. (Its removal
         ' is not seen under Mono: File.Exists does not map the backslashes of that path.)
         Dim startup As String = Directory.CreateDirectory("Start Menu/Programs/Startup").FullName
+        ' The remote password has no box in the dialog: Apply keeps the saved one.
+        File.WriteAllText("XMLs/setupsXML.xml", File.ReadAllText("XMLs/setupsXML.xml").Replace("<RemotePassword>1234", "<RemotePassword>5678"))
 
         Settings(main, AddressOf ChangeAndApply)
 
         Assert.Equal(lngInformation.InvalidPhone, mark)
         Assert.Equal({"Plus", "PBX"}, titles)
-        Assert.Equal("1234,True,+359888999000", Saved("setupsXML.xml", "Root/Setups/SIMPIN|Root/Setups/AutoStart|Root/Setups/RedirectNumber"))
+        Assert.Equal("1234,True,+359888999000,5678", Saved("setupsXML.xml", "Root/Setups/SIMPIN|Root/Setups/AutoStart|Root/Setups/RedirectNumber|Root/Setups/RemotePassword"))
         Assert.Equal("+359888000111,+359899111222", Numbers())
         Assert.Equal("Ivan", Saved("registerXML.xml", "Root/DisplayName"))
         Assert.Contains("VelvaVanSIP.exe", File.ReadAllText(Directory.GetFiles(startup).Single()))
@@ -171,6 +173,10 @@ Public Class SettingsTests
         Dim form As frmSettings = Opened()
         Assert.Equal(lngInformation.InvalidPIN & "|||", Applied(form, "123", "", ""))
         Assert.Equal(lngInformation.InvalidPIN & "|||", Applied(form, "123456789", "", ""))
+        ' OK stops where Apply stops, and the dialog stays open.
+        form.btnOK.PerformClick()
+        Assert.False(form.IsDisposed)
+        Assert.Equal("", Saved("setupsXML.xml", "Root/Setups/SIMPIN"))
         Assert.Equal("||Please specify Phone!|", Applied(form, "1234", "Office", ""))
         Assert.Equal("|Please specify Name!||", Applied(form, "1234", "", "+3592"))
         Assert.Equal("||Invalid Phone!|", Applied(form, "1234", "Office", "3592 1"))
@@ -178,6 +184,11 @@ Public Class SettingsTests
         ' In personal mode the rows are not checked; an empty PIN passes.
         form.rbPersonalMode.Checked = True
         Assert.Equal("|||", Applied(form, "", "Office", ""))
+        ' A settings file that can't be read stops Apply with the error box, and Apply stays on.
+        form.txtSIMPIN.Text = "1234"
+        File.WriteAllText("XMLs/setupsXML.xml", "")
+        Assert.Equal(1, Pressing("OK", Sub() form.btnApply.PerformClick()))
+        Assert.True(form.btnApply.Enabled)
     End Sub
 
     <Fact>

@@ -216,7 +216,8 @@ Partial Public Class frmSettings
         Dim DelPhone As String = ""
 
         Try
-            For Each node As XmlNode In receiveListsXml.SelectNodes("Root/ReceiveLists")
+            ' A copy of the list, so removing a node does not end its enumeration.
+            For Each node As XmlNode In receiveListsXml.SelectNodes("Root/ReceiveLists").Cast(Of XmlNode)().ToList()
                 For Each item As String In DeletedReceiveList
                     DelPhone = item
                     If DelPhone.Equals(node.SelectSingleNode("ReceiveList").InnerText) Then

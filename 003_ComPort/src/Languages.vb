@@ -155,9 +155,8 @@ Module Languages
 
     Private Sub GetCurrentLanguage()
         ' Loaded outside the Try, so a missing or malformed settings file throws to the caller.
-        ' Unlike the other paths, this one reads the working directory at each call rather than
-        ' using MyPath.
-        setupsXml.Load(System.Environment.CurrentDirectory & "\XMLs\setupsXML.xml")
+        ' Read from MyPath, where ChangeCurrentLanguage saves it.
+        setupsXml.Load(MyPath & "\XMLs\setupsXML.xml")
         Try
             ' If parsing fails, CurrentLanguageID keeps its previous value, which is 0 before the
             ' first successful read.
@@ -210,10 +209,10 @@ Module Languages
 
         Dim currLang As New Xml.XmlDocument
         Try
-            ' Because of the empty Catch below, one missing element in the chosen language stops
-            ' ChangeComponentsNames at that point with no message. Captions set before it show the
-            ' new language; later ones keep the previous texts. Every entry whose ID matches is
-            ' applied, so with duplicate IDs the last one wins.
+            ' One missing element in the chosen language stops ChangeComponentsNames at that point
+            ' and shows the error. Captions set before it show the new language; later ones keep
+            ' the previous texts. Every entry whose ID matches is applied, so with duplicate IDs
+            ' the last one wins.
             For Each str As System.Xml.XmlNode In langXml.SelectNodes("Root/Language")
                 If CInt(str.SelectSingleNode("ID").InnerText) = CurrentLanguageID Then
                     ChangeComponentsNames(str)
@@ -221,6 +220,7 @@ Module Languages
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

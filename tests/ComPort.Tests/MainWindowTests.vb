@@ -32,7 +32,10 @@ Public Class MainWindowTests
         Dim main As MainForm = Started()
         Dim items = main.LanguagesToolStripMenuItem.DropDownItems.Cast(Of ToolStripMenuItem)().ToList()
 
+        ' The working folder may change after the start; the program's own files are used.
+        Environment.CurrentDirectory = Path.GetTempPath()
         items(1).PerformClick()
+        Environment.CurrentDirectory = Folder
 
         Assert.Contains("<Language>2</Language>", File.ReadAllText("XMLs/setupsXML.xml"))
         Assert.Equal("Контакти", main.tabContacts.Text)

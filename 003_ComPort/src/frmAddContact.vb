@@ -309,10 +309,10 @@ Public Class frmAddContact
                     ' If the full name has only one word, there is no last name to read,
                     ' so the whole name goes to the first name.
                     Try
-                        ' Split on single spaces. A name with no space gives one part, so reading
-                        ' the second part throws and the catch puts the whole name in the first
-                        ' field.
-                        components = editUser.FullName.Split(" "c)
+                        ' Split at the first space: the rest, spaces and all, is the last name. A
+                        ' name with no space gives one part, so reading the second part throws and
+                        ' the catch puts the whole name in the first field.
+                        components = editUser.FullName.Split(New Char() {" "c}, 2)
                         Me.txtFirstName.Text = components(0)
                         Me.txtLastName.Text = components(1)
                     Catch

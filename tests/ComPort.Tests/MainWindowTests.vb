@@ -49,7 +49,7 @@ Public Class MainWindowTests
 
     Private Shared Sub Fill(ByVal form As frmAddContact, ByVal address As String, ByVal speedDial As String)
         form.txtFirstName.Text = "Ivan"
-        form.txtLastName.Text = "Petrov"
+        form.txtLastName.Text = "van Petrov"
         form.txtDisplayName.Text = "Ivan"
         form.txtIdAddress.Text = address
         form.txtSpeedDial.Text = speedDial
@@ -66,10 +66,10 @@ Public Class MainWindowTests
         main.lvContacts.Items("ivan@sip.example.org").Selected = True
         Dim title As String = ""
         Answering(Of frmAddContact)(Sub(form)
-                                        title = form.Text
+                                        title = form.Text & "|" & form.txtLastName.Text
                                         Fill(form, "+359888000111", "8")
                                     End Sub, Sub() main.ContactsEditMenuItem.PerformClick())
-        Assert.Equal("Edit contact", title)
+        Assert.Equal("Edit contact|van Petrov", title)
         Assert.Equal("Ivan=8,Maria=2,Office=1", Contacts(main))
         Assert.Contains("<IdAddress>+359888000111</IdAddress>", File.ReadAllText("XMLs/contactsXML.xml"))
 

@@ -79,15 +79,16 @@ Module PINManager
 
                 If .ShowDialog() = DialogResult.OK Then
                     PUKCode = .tbPIN.Text
+                    Dim frmNewPIN As frmPINNew
                     Do
-                        Dim frmNewPIN As New frmPINNew
+                        frmNewPIN = New frmPINNew
                         If frmNewPIN.ShowDialog() = DialogResult.Cancel Then
                             ' Finally still runs here, clearing the flag and querying again.
                             Exit Sub
                         Else
                             PINCode = frmNewPIN.tbPin.Text
                         End If
-                    Loop While frmPINNew.PIN <> ""
+                    Loop While frmNewPIN.PIN = ""
 
                     ' AT+CPIN=<PUK>,<new PIN> sends the PUK together with the new PIN, which
                     ' READY then saves in place of any PIN the SIM refused.

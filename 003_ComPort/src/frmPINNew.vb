@@ -56,8 +56,8 @@ Public Class frmPINNew
         End If
 
         Me.PIN = Me.tbPin.Text
-        ' The PIN is saved to the database before the modem has received the PUK command.
-        UpdateSIMPIN(Me.PIN)
+        ' The PIN is saved to the database once the modem, given the PUK, reports READY.
+        PINToSave = Me.PIN
 
         ' Setting DialogResult closes the modal form, so no Close call is needed.
         Me.DialogResult = DialogResult.OK

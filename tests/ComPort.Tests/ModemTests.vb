@@ -94,7 +94,8 @@ Public Class ModemTests
     Public Sub ALockedSIMTakesThePUKAndTheNewPINTwice()
         Dim main As MainForm = WithModem("--pin 1234 --puk 12345678")
         Dim refused As New Queue(Of String)({"1111", "2222", "3333"})
-        Dim unequal As String = Nothing
+        Dim puks As New Queue(Of String)({"87654321", "12345678"})
+        Dim unequal As String = Nothing, keptAfterRefusedPUK As Object = Nothing
 
         Answering(Of frmPINNew)(Sub(dialog)
                                     dialog.tbPin.Text = "4321"
@@ -105,12 +106,16 @@ Public Class ModemTests
                                     dialog.btnOK.PerformClick()
                                 End Sub, _
                                 Sub() Answering(Of frmPIN)(Sub(dialog)
-                                                               dialog.tbPIN.Text = If(dialog.IsPINRequest, refused.Dequeue(), "12345678")
+                                                               If Not dialog.IsPINRequest AndAlso puks.Count = 1 Then keptAfterRefusedPUK = Scalar(main, "SELECT SIMPIN AS value FROM Setups")
+                                                               dialog.tbPIN.Text = If(dialog.IsPINRequest, refused.Dequeue(), puks.Dequeue())
                                                                dialog.btnOK.PerformClick()
                                                            End Sub, AddressOf ModemManager.initModem))
 
         Assert.Equal("The PINs do not match.", unequal)
         Assert.True(modem.Printed("AT+CPIN=3333"))
+        Assert.True(modem.Printed("AT+CPIN=87654321,4321"))
+        ' The new PIN waits for the modem to take the PUK.
+        Assert.Equal("", keptAfterRefusedPUK)
         Assert.True(modem.Printed("AT+CPIN=12345678,4321"))
         Assert.True(Logged(main, "+CPIN: READY"))
         Assert.Equal("4321", Scalar(main, "SELECT SIMPIN AS value FROM Setups"))

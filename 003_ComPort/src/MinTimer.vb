@@ -9,7 +9,7 @@ Public Class MinTimer
     Public Event MinutesTick()
 
     Public Sub New()
-        secTimer.Interval = 6841
+        secTimer.Interval = 60000
         MinutesLeft = 0
     End Sub
 

@@ -34,6 +34,8 @@ Public Class HelperTests
         Assert.Equal("data with changes made!!", changed)
 
         Dim timer As New MinTimer With {.Interval = 3}
+        ' A tick is a minute.
+        Assert.Equal(60000, CType(GetType(MinTimer).GetProperty("secTimer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(timer), Timer).Interval)
         Dim minutes As Integer = 0
         AddHandler timer.MinutesTick, Sub() minutes += 1
         timer.StartTimer()

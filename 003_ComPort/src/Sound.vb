@@ -145,6 +145,7 @@ Public Class Sound
     End Structure
 
     Private Declare Function mixerOpen Lib "winmm.dll" (ByRef phmx As Integer, <MarshalAs(UnmanagedType.U4)> ByVal uMxId As Integer, ByVal dwCallback As Integer, ByVal dwInstance As Integer, ByVal fdwOpen As Integer) As Integer
+    Private Declare Function mixerClose Lib "winmm.dll" (ByVal hmx As Integer) As Integer
 
     Declare Function waveInOpen Lib "winmm.dll" (ByRef lphWaveIn As IntPtr, ByVal uDeviceID As IntPtr, ByRef lpFormat As WaveFormatEx, ByVal dwCallback As IntPtr, ByVal dwInstance As IntPtr, ByVal dwFlags As Integer) As Integer
 
@@ -164,9 +165,11 @@ Public Class Sound
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
         If mr = 0 Then
-            GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_WAVEIN, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc)
-            value = CInt(mxc.lMaximum * (Level / 100))
-            SetVolumeControl(mh, mxc, value)
+            If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_WAVEIN, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc) Then
+                value = CInt(mxc.lMaximum * (Level / 100))
+                SetVolumeControl(mh, mxc, value)
+            End If
+            mixerClose(mh)
         End If
     End Sub
 
@@ -178,9 +181,11 @@ Public Class Sound
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
         If mr = 0 Then
-            GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc)
-            value = CInt(mxc.lMaximum * (Level / 100))
-            SetVolumeControl(mh, mxc, value)
+            If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc) Then
+                value = CInt(mxc.lMaximum * (Level / 100))
+                SetVolumeControl(mh, mxc, value)
+            End If
+            mixerClose(mh)
         End If
     End Sub
 
@@ -193,14 +198,16 @@ Public Class Sound
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_SRC_MICROPHONE, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
         If mr = 0 Then
-            GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_SRC_MICROPHONE, MIXERCONTROL_CONTROLTYPE_MUTE, mxc)
-            If boolMute Then
-                ' 0th bit
-                value = 1
-            Else
-                value = 0
+            If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_SRC_MICROPHONE, MIXERCONTROL_CONTROLTYPE_MUTE, mxc) Then
+                If boolMute Then
+                    ' 0th bit
+                    value = 1
+                Else
+                    value = 0
+                End If
+                SetVolumeControl(mh, mxc, value)
             End If
-            SetVolumeControl(mh, mxc, value)
+            mixerClose(mh)
         End If
     End Sub
 
@@ -217,6 +224,7 @@ Public Class Sound
                 .dwComponentType = componentType
             End With
             mr = mixerGetLineInfo(mh, mxl, MIXER_GETLINEINFOF_COMPONENTTYPE)
+            mixerClose(mh)
 
             If InStr(mxl.Target.szPname, "C-Media", CompareMethod.Text) <> 0 Then ' it's  USB Audio, USAudio20 is the newly released one.
                 USBAudioName = mxl.Target.szPname

@@ -6,6 +6,8 @@ Public Class Balloon
     ' Valued as ToolTipIcon.
     Public Enum BalloonMessageTypes
         Info = 1
+        Warning = 2
+        [Error] = 3
     End Enum
 
     Private Const BalloonTimeOut As Integer = 5000

@@ -17,7 +17,7 @@ Module DeviceFilter
             If m.Msg = WM_DEVICECHANGE Then
                 ' For WM_DEVICECHANGE, WParam carries the DBT_ event code.
                 Dim whatHappened As Integer = m.WParam.ToInt32()
-                If whatHappened >= DBT_DEVICEARRIVAL Or whatHappened <= &H8006 Then
+                If whatHappened >= DBT_DEVICEARRIVAL And whatHappened <= &H8006 Then
                     ' Reconnection is tried only while no modem is found, so device events are
                     ' ignored while a modem is connected.
                     If Not MainForm.IsModemFound Then MainForm.ReconnectModem()

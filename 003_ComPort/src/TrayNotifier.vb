@@ -120,7 +120,7 @@ Public Class TrayNotifier
 
         Balloon.HideBalloon(TrayIcon)
 
-        Balloon.DisplayBalloon(TrayIcon, tipTitle, tipText, Balloon.BalloonMessageTypes.Info)
+        Balloon.DisplayBalloon(TrayIcon, tipTitle, tipText, CType(tipIcon, Balloon.BalloonMessageTypes))
     End Sub
 
     Public Sub HideBalloonTip()
@@ -157,6 +157,7 @@ Public Class TrayNotifier
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             tmrFlick.Dispose()
+            tmrTimeOut.Dispose()
             TrayIcon.Dispose()
         End If
     End Sub

@@ -26,7 +26,8 @@ Public Class WEB_SQLInterface
     End Property
 
     Public Sub SendSQL(ByVal UserName As String, ByVal UserPass As String, ByVal PARAM As String, ByVal SQL As String)
-        WB.Navigate(MyURL & "UserName=" & EncodeQueryValue(UserName) & "&UserPass=" & EncodeQueryValue(UserPass) & "&PARAM=" & EncodeQueryValue(PARAM) & "&SQL=" & EncodeQueryValue(SQL))
+        ' The values go in the body of a form POST, so the password stays out of the URL.
+        WB.Navigate(MyURL, "", System.Text.Encoding.ASCII.GetBytes("UserName=" & EncodeQueryValue(UserName) & "&UserPass=" & EncodeQueryValue(UserPass) & "&PARAM=" & EncodeQueryValue(PARAM) & "&SQL=" & EncodeQueryValue(SQL)), "Content-Type: application/x-www-form-urlencoded" & vbCrLf)
     End Sub
 
     Private Shared Function EncodeQueryValue(ByVal value As String) As String
@@ -36,6 +37,7 @@ Public Class WEB_SQLInterface
 
     Private Sub Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles WB.Navigated
         Dim New_Str As String
+        Dim Parse_Error As String = ""
         Dim Storage(1, 1) As String                                 'Използва се за получаване на резултата от MYSQL
 
         Dim SQL_BodyFill As HtmlElement                             'Използват се за анализ на резултат от MySQL заявка
@@ -65,8 +67,9 @@ Public Class WEB_SQLInterface
                     Storage(0, 0) = ""
                 End If
             End If
-        Catch
+        Catch ex As Exception
             Storage(0, 0) = ""
+            Parse_Error = ex.Message
         End Try
 
 
@@ -83,7 +86,7 @@ Public Class WEB_SQLInterface
         End Try
 
         'Вдигане на събитието за приключване на заявката
-        RaiseEvent Ready(Storage, New_Str)
+        RaiseEvent Ready(Storage, Parse_Error & New_Str)
     End Sub
 
 #End Region

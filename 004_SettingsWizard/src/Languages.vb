@@ -14,23 +14,24 @@ Module Languages
 
     Public Sub LoadLanguage()
         Dim myCmd As OleDbCommand = New OleDbCommand
-        ' Settings.dbCon must already be open. Otherwise ExecuteReader throws, the Catch ignores
+        ' Settings.dbCon must already be open. Otherwise ExecuteReader throws, the Catch shows
         ' it, and the text fields keep their previous values.
         myCmd.Connection = Settings.dbCon
-        Dim myStr As String = "Select * FROM Languages WHERE [id] = 1"
+        ' The language stored in the settings, which ChangeCurrentLanguage sets.
+        Dim myStr As String = "Select * FROM Languages WHERE [id] = (SELECT [Language] FROM Setups WHERE UserID = 1)"
         Dim reader As OleDbDataReader
         Try
             myCmd.CommandText = myStr
             reader = myCmd.ExecuteReader
             Using (reader)
                 ' If no row matches, or a column is DBNull, reading the columns throws and is
-                ' ignored.
+                ' shown.
                 reader.Read()
                 ChangeComponentsNames(reader)
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show("Error Loading Language: " + ex.Message, "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -51,7 +52,7 @@ Module Languages
             myCmd.Parameters.Add("@languageID", OleDbType.Integer).Value = LanguageID
             myCmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            MessageBox.Show("Error Saving Language: " + ex.Message, "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Module

@@ -49,11 +49,14 @@ Module Settings
             While reader.Read
                 setups.receiveList.Add(CStr(reader("receiveList")))
             End While
+            reader.Close()
             myTran.Commit()
         Catch ex As Exception
             ' Fields assigned before the error keep their new values, and the list may be partly
-            ' filled.
+            ' filled; the error is shown.
+            If reader IsNot Nothing Then reader.Close()
             myTran.Rollback()
+            MessageBox.Show("Error Loading Settings: " + ex.Message, "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Module

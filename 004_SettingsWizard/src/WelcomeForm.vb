@@ -35,6 +35,8 @@ Public Class WelcomeForm
                 MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbCon.Close()
             Application.Exit()
+            ' Application.Exit lets this Load go on; End stops it before the settings are read.
+            End
         End Try
     End Sub
 End Class

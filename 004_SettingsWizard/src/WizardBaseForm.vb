@@ -170,10 +170,13 @@ Public Class WizardBaseForm
                             myCommand.ExecuteNonQuery()
                         Next
                         myTrans.Commit()
-                    Catch
+                    Catch ex As Exception
                         myTrans.Rollback()
+                        ' The user is told, and the wizard stays on this step.
+                        MessageBox.Show("Error Saving Settings: " + ex.Message, "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
-                    ' This reload runs whether the save was committed or rolled back.
+                    ' This reload runs once the save was committed.
                     Settings.LoadSetups()
 
                     WelcomeForm.Close()

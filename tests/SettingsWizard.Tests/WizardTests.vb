@@ -68,6 +68,22 @@ Public Class WizardTests
         Return text
     End Function
 
+    ' Runs the action and closes each message box it shows; gives their titles.
+    Private Shared Function Boxes(ByVal action As Action) As String
+        Dim titles As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                       titles.Add(box.Text)
+                                       box.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        action()
+        timer.Dispose()
+        Return String.Join(",", titles)
+    End Function
+
     <Fact>
     Public Sub FinishSavesWhatTheStepsHold()
         Start()
@@ -163,9 +179,20 @@ Public Class WizardTests
         Press(F.Step5_Add_Numbers_To_recieve_calls.btnNext)
         F.Step6_Phone_Divert.chbRedirectOnlyTo.Checked = True
         F.Step6_Phone_Divert.txtRedirectSkypeName.Text = "bob"
-        Press(F.Step6_Phone_Divert.btnNext)
+        ' The user is told, and the wizard stays on its last step.
+        Assert.Equal("Error!", Boxes(Sub() Press(F.Step6_Phone_Divert.btnNext)))
+        Assert.True(F.Step6_Phone_Divert.Visible)
 
         Assert.Equal(before, Query(SetupsRow))
         Assert.Equal("yourphone", Query("SELECT receiveList FROM receiveLists"))
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenLanguagesTextsAreLoaded()
+        Query("INSERT INTO Languages VALUES (2, 'Klingeln', 'Direkt weiterleiten')")
+        Start()
+        Global.SettingsWizard.Languages.ChangeCurrentLanguage(2)
+        Global.SettingsWizard.Languages.LoadLanguage()
+        Assert.Equal("Klingeln", Global.SettingsWizard.Languages.lngRings)
     End Sub
 End Class

@@ -108,9 +108,11 @@ namespace InstallAssembly
         {
             // Does nothing when the key is missing, so the value is only set for a user who
             // already has that client's settings.
-            RegistryKey rKey2 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Skype\Phone\UI", true);
-            if (rKey2 != null)
-                rKey2.SetValue("APITimeoutDisabled", value, RegistryValueKind.DWord);
+            using (RegistryKey rKey2 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Skype\Phone\UI", true))
+            {
+                if (rKey2 != null)
+                    rKey2.SetValue("APITimeoutDisabled", value, RegistryValueKind.DWord);
+            }
         }
 
         /// <summary>

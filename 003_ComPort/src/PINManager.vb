@@ -90,9 +90,7 @@ Module PINManager
                         End If
                     Loop While frmNewPIN.PIN = ""
 
-                    ' AT+CPIN=<PUK>,<new PIN> sends the PUK together with the new PIN, which
-                    ' READY then saves in place of any PIN the SIM refused.
-                    PINToSave = PINCode
+                    ' AT+CPIN=<PUK>,<new PIN> sends the PUK together with the new PIN.
                     ModemManager.SendCommand("AT+CPIN=" + PUKCode + "," + PINCode)
 
                 End If

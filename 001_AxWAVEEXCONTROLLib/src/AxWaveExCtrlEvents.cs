@@ -128,7 +128,7 @@ namespace AxWAVEEXCONTROLLib
       parent.RaiseOnOnPositionChange(parent, e);
     }
     
-  }; 
+  }
 
 
 

@@ -108,10 +108,10 @@ namespace InstallAssembly
         {
             // Does nothing when the key is missing, so the value is only set for a user who
             // already has that client's settings.
-            using (RegistryKey rKey2 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Skype\Phone\UI", true))
+            using (RegistryKey key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Skype\Phone\UI", true))
             {
-                if (rKey2 != null)
-                    rKey2.SetValue("APITimeoutDisabled", value, RegistryValueKind.DWord);
+                if (key != null)
+                    key.SetValue("APITimeoutDisabled", value, RegistryValueKind.DWord);
             }
         }
 

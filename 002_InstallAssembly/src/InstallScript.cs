@@ -225,14 +225,14 @@ namespace InstallAssembly
                 break;
             }
 
-            global::InstallScript.SetupBox StopNow = new global::InstallScript.SetupBox(title, text, yes, no);
+            global::InstallScript.SetupBox setupBox = new global::InstallScript.SetupBox(title, text, yes, no);
 
             // Answering No to "keep your settings" deletes the whole install folder.
-            if (StopNow.ShowDialog() == DialogResult.No)
+            if (setupBox.ShowDialog() == DialogResult.No)
             {
                 CompletelyRemove(customParameters);
             }
-            StopNow = null;
+            setupBox = null;
         }
 
         private void CompletelyRemove(InstallerCustomParameters customParameters)

@@ -15,7 +15,7 @@ Public Class Step4_Phone_to_Skype
         rdReceiveOnly.Checked = Not setups.recieveCallsFromAny
     End Sub
 
-    Private Sub Step1_PIN_Code_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Step4_Phone_to_Skype_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitForm()
         lblTitle.Text = "Phone To Skype:"
         lblInfo.Text = "Please, specify the way that IxveNorr handles incoming mobile calls!"

@@ -17,7 +17,7 @@ Public Class Step5_Add_Numbers_To_recieve_calls
             lstReceivePhonesList.Items.Add(setups.receiveList(i))
         Next
     End Sub
-    Private Sub Step1_PIN_Code_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Step5_Add_Numbers_To_recieve_calls_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitForm()
         lblTitle.Text = "Receive Call List:"
         lblInfo.Text = "Please, enter phone numbers, you want your IxveNorr to receive calls from!"

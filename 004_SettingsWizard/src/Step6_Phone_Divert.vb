@@ -11,7 +11,7 @@ Public Class Step6_Phone_Divert
         txtRedirectSkypeName.Text = setups.redirectSkypeName
     End Sub
 
-    Private Sub Step1_PIN_Code_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Step6_Phone_Divert_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitForm()
         lblTitle.Text = "Phone Divert:"
         lblInfo.Text = "Please, enter Skype account or SkypeOut number that you want your Ixvenorr to divert the call to! (appropriate when the user is travelling abroad)"

@@ -25,9 +25,8 @@ Public Class Step5_Add_Numbers_To_recieve_calls
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If txtAddNumber.Text = "" Then Exit Sub
-        Dim pat As String = "^[+]*[0-9]+$"
-        Dim r As Regex = New Regex(pat)
-        If r.IsMatch(txtAddNumber.Text) = False Then
+        Dim RegPhone As Regex = New Regex("^[+]*[0-9]+$")
+        If RegPhone.IsMatch(txtAddNumber.Text) = False Then
             lblErrorMsg.Text = "Phone number is not valid!"
             lblErrorMsg.Visible = True
             Exit Sub

@@ -14,8 +14,6 @@ Public Class WizardBaseForm
 
    
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
-        If Settings.myStep = 6 Then Settings.myStep = 6
-
         Select Case Settings.myStep
             Case 0 'welcome
                 WelcomeForm.Hide()

@@ -30,13 +30,13 @@ Class PerPixelAlphaForm
             Dim pointSource As New Win32.Point(0, 0)
             Dim topPos As New Win32.Point(Me.Left, Me.Top)
             Dim blend As New Win32.BLENDFUNCTION
-            blend.BlendOp = 0 ' AC_SRC_OVER
+            blend.BlendOp = Win32.AC_SRC_OVER
             blend.BlendFlags = 0
             blend.SourceConstantAlpha = opacity
-            blend.AlphaFormat = 1 ' AC_SRC_ALPHA
+            blend.AlphaFormat = Win32.AC_SRC_ALPHA
             ' The window takes the bitmap's size and keeps its position, and opacity scales every
             ' pixel's alpha.
-            Win32.UpdateLayeredWindow(Me.Handle, screenDc, topPos, size, memDc, pointSource, 0, blend, 2) ' 2 = ULW_ALPHA
+            Win32.UpdateLayeredWindow(Me.Handle, screenDc, topPos, size, memDc, pointSource, 0, blend, Win32.ULW_ALPHA)
         Finally
             Win32.ReleaseDC(IntPtr.Zero, screenDc)
             ' Our bitmap is swapped out of the DC before it is deleted, because a selected GDI

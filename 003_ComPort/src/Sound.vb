@@ -164,7 +164,7 @@ Public Class Sound
         Dim value As Integer
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
-        If mr = 0 Then
+        If mr = MMSYSERR_NOERROR Then
             If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_WAVEIN, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc) Then
                 value = CInt(mxc.lMaximum * (Level / 100))
                 SetVolumeControl(mh, mxc, value)
@@ -180,7 +180,7 @@ Public Class Sound
         Dim value As Integer
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
-        If mr = 0 Then
+        If mr = MMSYSERR_NOERROR Then
             If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_DST_SPEAKERS, MIXERCONTROL_CONTROLTYPE_VOLUME, mxc) Then
                 value = CInt(mxc.lMaximum * (Level / 100))
                 SetVolumeControl(mh, mxc, value)
@@ -197,7 +197,7 @@ Public Class Sound
         Dim value As Integer
         DetectUSBAudio(Sound.MIXERLINE_COMPONENTTYPE_SRC_MICROPHONE, mxId) ': should detect them first
         mr = mixerOpen(mh, mxId, 0, 0, 0)
-        If mr = 0 Then
+        If mr = MMSYSERR_NOERROR Then
             If GetVolumeControl(mh, MIXERLINE_COMPONENTTYPE_SRC_MICROPHONE, MIXERCONTROL_CONTROLTYPE_MUTE, mxc) Then
                 If boolMute Then
                     ' 0th bit
@@ -255,7 +255,7 @@ Public Class Sound
             .dwComponentType = componentType
         End With
         mr = mixerGetLineInfo(hmixer, mxl, MIXER_GETLINEINFOF_COMPONENTTYPE)
-        If 0 = mr Then
+        If MMSYSERR_NOERROR = mr Then
             If componentType = MIXERLINE_COMPONENTTYPE_DST_WAVEIN Then
                 ' for the wave-in destination, look for
                 ' its microphone source line
@@ -288,7 +288,7 @@ Public Class Sound
             End With
 
             mr = mixerGetLineControls(hmixer, mxlc, MIXER_GETLINECONTROLSF_ONEBYTYPE)
-            If 0 = mr Then
+            If MMSYSERR_NOERROR = mr Then
                 'copy the allocated structure back to mxc and delete from
                 'memory
                 mxc = Marshal.PtrToStructure(mxlc.pamxctrl, GetType(MIXERCONTROL))
@@ -328,7 +328,7 @@ Public Class Sound
 
         mr = mixerSetControlDetails(hmixer, mxcd, 0)
         Marshal.FreeHGlobal(pData)
-        If 0 = mr Then
+        If MMSYSERR_NOERROR = mr Then
             Return True
         Else
             Return False

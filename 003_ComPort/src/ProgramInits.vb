@@ -78,7 +78,7 @@ Public Class ProgramInits
     ''' Paths resolve against the process's current directory, which can differ from the
     ''' executable's folder.
     ''' </summary>
-    Dim MyPath As String = System.Environment.CurrentDirectory.ToString()
+    Dim MyPath As String = System.Environment.CurrentDirectory
 
     ''' <summary>
     ''' Loads the modem and forwarding settings, then the receive list. Any exception shows a

@@ -9,7 +9,7 @@ Imports System.Web
 ''' </summary>
 Public Class SIPManager
 
-    Dim MyPath As String = System.Environment.CurrentDirectory.ToString()
+    Dim MyPath As String = System.Environment.CurrentDirectory
 
     Private Shared sipContactsHash As New Dictionary(Of String, SipUser)
     Public Event sipContactsLoaded()

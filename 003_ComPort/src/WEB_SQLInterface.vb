@@ -36,7 +36,7 @@ Public Class WEB_SQLInterface
     End Function
 
     Private Sub Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles WB.Navigated
-        Dim New_Str As String
+        Dim Server_Error As String
         Dim Parse_Error As String = ""
         Dim Storage(1, 1) As String                                 'Използва се за получаване на резултата от MYSQL
 
@@ -77,16 +77,16 @@ Public Class WEB_SQLInterface
         Try
             SQL_ROW = WB.Document.GetElementById("tblERROR").FirstChild
             If Not SQL_ROW Is Nothing Then
-                New_Str = SQL_ROW.InnerText
+                Server_Error = SQL_ROW.InnerText
             Else
-                New_Str = ""
+                Server_Error = ""
             End If
         Catch
             Storage(0, 0) = ""
         End Try
 
         'Вдигане на събитието за приключване на заявката
-        RaiseEvent Ready(Storage, Parse_Error & New_Str)
+        RaiseEvent Ready(Storage, Parse_Error & Server_Error)
     End Sub
 
 #End Region

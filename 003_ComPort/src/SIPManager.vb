@@ -68,9 +68,9 @@ Public Class SIPManager
             ' With an empty dictionary the upper bound is -1, which gives a zero-length array
             ' rather than Nothing. Callers get a copy, so changing it does not touch the
             ' dictionary.
-            Dim aux(sipContactsHash.Count - 1) As SipUser
-            sipContactsHash.Values.CopyTo(aux, 0)
-            Return aux
+            Dim contacts(sipContactsHash.Count - 1) As SipUser
+            sipContactsHash.Values.CopyTo(contacts, 0)
+            Return contacts
         End Get
     End Property
 

@@ -5,15 +5,15 @@ Public Class audio
     Public Sub SendInfo(ByVal InfoNumber As UInt16)
         System.Threading.Thread.Sleep(200)
         Dim i As Integer
-        Dim s As String
+        Dim digits As String
         ' Digits are joined with commas and the last one is added after the loop, so 123 gives
         ' "1,2,3".
         For i = 1 To Len(InfoNumber.ToString) - 1
-            s += Mid(InfoNumber.ToString, i, 1) & ","
+            digits += Mid(InfoNumber.ToString, i, 1) & ","
         Next
-        s += Mid(InfoNumber.ToString, i, 1)
+        digits += Mid(InfoNumber.ToString, i, 1)
         ' For 123 this sends AT+VTS="A,1,2,3,A".
-        ModemManager.SendCommand("AT+VTS=""" & "A," & s & ",A" & """")
+        ModemManager.SendCommand("AT+VTS=""" & "A," & digits & ",A" & """")
     End Sub
 
     Public Sub SmartPhoneToneStop()

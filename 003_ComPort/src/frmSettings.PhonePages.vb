@@ -18,22 +18,22 @@ Partial Public Class frmSettings
         ' third one is used.
         Dim iCount, DirSlash As Integer
         Dim sPath As String
-        Dim sLong(127) As Integer
+        Dim slashPositions(127) As Integer
 
         sPath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
 
         DirSlash = 0
         For iCount = 1 To Len(sPath)
             If Mid$(sPath, iCount, 1) = "\" Then
-                sLong(DirSlash) = iCount
+                slashPositions(DirSlash) = iCount
                 DirSlash = DirSlash + 1
             End If
         Next
 
         ' Keeps everything up to the third backslash, e.g. "C:\Users\x\AppData\Roaming" has
         ' backslashes at 3, 9 and 11, giving "C:\Users\x\" plus the Startup folder. With fewer
-        ' than three backslashes sLong(2) stays 0 and only the relative folder is left.
-        sPath = Microsoft.VisualBasic.Left(sPath, sLong(2)) & "Start Menu\Programs\Startup\"
+        ' than three backslashes slashPositions(2) stays 0 and only the relative folder is left.
+        sPath = Microsoft.VisualBasic.Left(sPath, slashPositions(2)) & "Start Menu\Programs\Startup\"
 
         ' Any failure creating or saving the shortcut is reported as False rather than thrown.
         Try
@@ -67,20 +67,20 @@ Partial Public Class frmSettings
 
         Dim iCount, DirSlash As Integer
         Dim sPath As String
-        Dim sLong(127) As Integer
+        Dim slashPositions(127) As Integer
 
         sPath = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
 
         DirSlash = 0
         For iCount = 1 To Len(sPath)
             If Mid$(sPath, iCount, 1) = "\" Then
-                sLong(DirSlash) = iCount
+                slashPositions(DirSlash) = iCount
                 DirSlash = DirSlash + 1
             End If
         Next
 
         ' Must produce the same folder as StartFromStartUp, or the shortcut will not be found.
-        sPath = Microsoft.VisualBasic.Left(sPath, sLong(2)) & "Start Menu\Programs\Startup\"
+        sPath = Microsoft.VisualBasic.Left(sPath, slashPositions(2)) & "Start Menu\Programs\Startup\"
 
         'remove shortcut
         Try
@@ -144,11 +144,11 @@ Partial Public Class frmSettings
 
         Try
             Dim LoopPhone As String
-            Dim FirstNode As Boolean = True
+            Dim isNewPhone As Boolean = True
 
             For Each item As String In ReceiveList
                 LoopPhone = item
-                FirstNode = True
+                isNewPhone = True
 
                 ' Entries after the first Nothing are skipped.
                 If LoopPhone Is Nothing Then Exit For
@@ -156,11 +156,11 @@ Partial Public Class frmSettings
                 ' document, duplicates inside ReceiveList also collapse to one.
                 For Each nodeRL As XmlNode In receiveListsXml.SelectNodes("Root/ReceiveLists")
                     If nodeRL.SelectSingleNode("ReceiveList").InnerText = LoopPhone Then
-                        FirstNode = False
+                        isNewPhone = False
                     End If
                 Next
 
-                If FirstNode = True Then
+                If isNewPhone = True Then
                     ' The node is built as raw XML text, so the phone goes through
                     ' ReplaceEscapeSymbols. UserID is always 1. Setting InnerXml reparses all of
                     ' the root's content.

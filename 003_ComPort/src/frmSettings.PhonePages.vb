@@ -143,11 +143,9 @@ Partial Public Class frmSettings
         End If
 
         Try
-            Dim LoopPhone As String
             Dim isNewPhone As Boolean = True
 
-            For Each item As String In ReceiveList
-                LoopPhone = item
+            For Each LoopPhone As String In ReceiveList
                 isNewPhone = True
 
                 ' Entries after the first Nothing are skipped.
@@ -166,7 +164,7 @@ Partial Public Class frmSettings
                     ' the root's content.
                     receiveListsXml.DocumentElement.InnerXml += "<ReceiveLists>" + _
                               "<UserID>" & 1 & "</UserID>" + _
-                              "<ReceiveList>" & ReplaceEscapeSymbols(LoopPhone.ToString) & "</ReceiveList>" + _
+                              "<ReceiveList>" & ReplaceEscapeSymbols(LoopPhone) & "</ReceiveList>" + _
                               "</ReceiveLists>"
                 End If
             Next
@@ -213,13 +211,10 @@ Partial Public Class frmSettings
             Exit Sub
         End If
 
-        Dim DelPhone As String = ""
-
         Try
             ' A copy of the list, so removing a node does not end its enumeration.
             For Each node As XmlNode In receiveListsXml.SelectNodes("Root/ReceiveLists").Cast(Of XmlNode)().ToList()
-                For Each item As String In DeletedReceiveList
-                    DelPhone = item
+                For Each DelPhone As String In DeletedReceiveList
                     If DelPhone.Equals(node.SelectSingleNode("ReceiveList").InnerText) Then
                         receiveListsXml.DocumentElement.RemoveChild(node)
                     End If

@@ -162,7 +162,6 @@ Partial Public Class frmSettings
 
     Private Sub frmSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer = 0
-        Dim receiveArrayValue As String
         ' Initialize language    
         Call InitLanguage()
 
@@ -212,8 +211,7 @@ Partial Public Class frmSettings
         ' The loop stops at the first entry equal to Nothing. A VB String compared with Nothing
         ' also treats "" as Nothing, so an empty entry ends the list as well.
         Do While setups.Setups.receiveList(i) <> Nothing
-            receiveArrayValue = setups.Setups.receiveList(i)
-            lstReceivePhonesList.Items.Add(receiveArrayValue)
+            lstReceivePhonesList.Items.Add(setups.Setups.receiveList(i))
             i = i + 1
         Loop
 
@@ -381,7 +379,6 @@ Partial Public Class frmSettings
 
     Private Sub ApplyChanges()
         Dim node As XmlNode
-        Dim enumer As XmlNodeList
         Try
             ' A missing or malformed file ends at the NoDatabase message below.
             setupsXml.Load(Environment.CurrentDirectory & "\XMLs\setupsXML.xml")
@@ -390,9 +387,7 @@ Partial Public Class frmSettings
             ' Only Setups elements with UserID 1 are updated. If none match, the file is saved
             ' unchanged. A missing child element makes SelectSingleNode return Nothing, and the
             ' error ends up at the NoDatabase message.
-            enumer = setupsXml.SelectNodes("Root/Setups[UserID='1']")
-
-            For Each node In enumer
+            For Each node In setupsXml.SelectNodes("Root/Setups[UserID='1']")
 
                 'update setups table
                 node.SelectSingleNode("SIMPIN").InnerText = txtSIMPIN.Text

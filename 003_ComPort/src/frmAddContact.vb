@@ -175,15 +175,15 @@ Public Class frmAddContact
         ' only if they are changed
         Dim addrCounter As Byte = 0
         Dim speedDialCounter As Byte = 0
-        Dim perm1 As Byte = 2
-        Dim perm2 As Byte = 2
+        Dim addrLimit As Byte = 2
+        Dim speedDialLimit As Byte = 2
 
         ' Edit mode needs ContactUser set beforehand, since its stored values are compared with
-        ' the form. A perm value of 2 means the field is unchanged. The contact's own entry then
-        ' matches once, and only a second match is a duplicate. A perm value of 1 means the field
+        ' the form. A limit of 2 means the field is unchanged. The contact's own entry then
+        ' matches once, and only a second match is a duplicate. A limit of 1 means the field
         ' changed, so the first match is already another contact.
-        If (Me.ContactUser.SpeedDial <> Me.txtSpeedDial.Text) Then perm2 = 1
-        If (Me.ContactUser.IdAddress <> Me.txtIdAddress.Text) Then perm1 = 1
+        If (Me.ContactUser.SpeedDial <> Me.txtSpeedDial.Text) Then speedDialLimit = 1
+        If (Me.ContactUser.IdAddress <> Me.txtIdAddress.Text) Then addrLimit = 1
 
         ' Checking contact data.
         Dim comUser As SIPManager.SipUser
@@ -192,9 +192,9 @@ Public Class frmAddContact
                 speedDialCounter += 1
                 ' Example: the speed dial stays "5", so the own entry counts as 1 and another "5"
                 ' reaches 2 and is rejected. If it changes to "7", any entry with "7" reaches 1
-                ' and is rejected. The loop returns when a counter equals its perm, so neither
+                ' and is rejected. The loop returns when a counter equals its limit, so neither
                 ' counter goes past 2.
-                If (speedDialCounter = perm2) Then
+                If (speedDialCounter = speedDialLimit) Then
                     MessageBox.Show("There's already a contact with such speeddial.", _
                                     "Contact Error", _
                                     MessageBoxButtons.OK, _
@@ -206,7 +206,7 @@ Public Class frmAddContact
             End If
             If (comUser.IdAddress = Me.txtIdAddress.Text) Then
                 addrCounter += 1
-                If (addrCounter = perm1) Then
+                If (addrCounter = addrLimit) Then
                     MessageBox.Show("There's already a contact with such address.", _
                                     "Contact Error", _
                                     MessageBoxButtons.OK, _

@@ -5,7 +5,7 @@ Public Class frmAddContact
 
 #Region " Members "
 
-    Private MyPath As String = Environment.CurrentDirectory.ToString()
+    Private MyPath As String = Environment.CurrentDirectory
 
     ' Contact user.
     Private sUser As SIPManager.SipUser
@@ -110,9 +110,6 @@ Public Class frmAddContact
                 Return False
             End If
         Next comUser
-
-        ' SIP manager object.
-        Dim sipMan As SIPManager = New SIPManager()
 
         ' Getting contact from form.
         Dim newUser As New SIPManager.SipUser()
@@ -256,8 +253,7 @@ Public Class frmAddContact
         End If
 
         Dim rexOr As Regex = New Regex("(^(\+|0){0,1}[0-9]+$)|([\w.%-]+@\w(\w|-)*(\.(\w+|-)+)+)")
-        Dim flag As Boolean = rexOr.IsMatch(idAddress)
-        Return flag
+        Return rexOr.IsMatch(idAddress)
     End Function
 
     Private Function IsSpeedDialValid(ByVal speedDial As String) As Boolean
@@ -269,8 +265,7 @@ Public Class frmAddContact
         ' Accepts only a positive whole number without a leading zero. For example, "7" and "12"
         ' pass, while "0" and "05" fail.
         Dim rexOr As Regex = New Regex("^[1-9]{1}[0-9]{0,}$")
-        Dim flag As Boolean = rexOr.IsMatch(speedDial)
-        Return flag
+        Return rexOr.IsMatch(speedDial)
     End Function
 
     Private Sub ClearAllErrors()

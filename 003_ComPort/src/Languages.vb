@@ -175,9 +175,9 @@ Module Languages
             ' Meant to run once: each call appends another set of entries, each with its own Click
             ' handler. An exception stops adding at that entry; entries added before it remain,
             ' and LoadLanguage still runs.
-            For Each langName As System.Xml.XmlNode In langXml.SelectNodes("Root/Language")
-                With CType(MainForm.LanguagesToolStripMenuItem.DropDownItems.Add(langName.SelectSingleNode("LangName").InnerText), ToolStripMenuItem)
-                    .Tag = langName.SelectSingleNode("ID").InnerText
+            For Each langNode As System.Xml.XmlNode In langXml.SelectNodes("Root/Language")
+                With CType(MainForm.LanguagesToolStripMenuItem.DropDownItems.Add(langNode.SelectSingleNode("LangName").InnerText), ToolStripMenuItem)
+                    .Tag = langNode.SelectSingleNode("ID").InnerText
                     AddHandler .Click, AddressOf LanguageClick
                     ' With CheckOnClick a click toggles Checked. LanguageClick then sets the state
                     ' explicitly, and the active entry is disabled so a second click cannot
@@ -213,9 +213,9 @@ Module Languages
             ' and shows the error. Captions set before it show the new language; later ones keep
             ' the previous texts. Every entry whose ID matches is applied, so with duplicate IDs
             ' the last one wins.
-            For Each str As System.Xml.XmlNode In langXml.SelectNodes("Root/Language")
-                If CInt(str.SelectSingleNode("ID").InnerText) = CurrentLanguageID Then
-                    ChangeComponentsNames(str)
+            For Each langNode As System.Xml.XmlNode In langXml.SelectNodes("Root/Language")
+                If CInt(langNode.SelectSingleNode("ID").InnerText) = CurrentLanguageID Then
+                    ChangeComponentsNames(langNode)
                 End If
             Next
 

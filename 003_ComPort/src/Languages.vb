@@ -11,7 +11,7 @@ Module Languages
     ''' <summary>
     ''' Captured once, when the module is first used.
     ''' </summary>
-    Private MyPath As String = System.Environment.CurrentDirectory.ToString
+    Private MyPath As String = System.Environment.CurrentDirectory
     Private CurrentLanguageID As Integer
 
     Public lngButtons As ButtonsLanguages
@@ -207,7 +207,6 @@ Module Languages
             End If
         Next
 
-        Dim currLang As New Xml.XmlDocument
         Try
             ' One missing element in the chosen language stops ChangeComponentsNames at that point
             ' and shows the error. Captions set before it show the new language; later ones keep
